@@ -19,10 +19,13 @@ Friend Module Host
             Sub()
                 Try
                     Directory.SetCurrentDirectory(WorkingFolder)
-                    For Each folder In {Work, Temp}
-                        If Directory.Exists(folder) Then Directory.Delete(folder, True)
-                        Directory.CreateDirectory(folder)
+                    For Each entry In Directory.GetFiles(Work)
+                        File.Delete(entry)
                     Next
+                    For Each folder In Directory.GetDirectories(Work).Concat({Temp}).Where(AddressOf Directory.Exists)
+                        Directory.Delete(folder, True)
+                    Next
+                    Directory.CreateDirectory(Temp)
                     If beforeStart IsNot Nothing Then beforeStart()
                     Dim main As Form1 = Global.d_s_b_u_f_f.My.MyProject.Forms.Form1
                     main.Show()
