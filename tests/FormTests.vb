@@ -51,9 +51,7 @@ Public Class FormTests
                 Dim captions = Function() String.Join(",", {main.Button2.Text, main.Button3.Text, main.Button4.Text, main.Button5.Text, main.Button6.Text})
                 main.Button9.PerformClick()
                 Assert.Equal("Info,Trim,DLDI,UnPack,Pack", captions())
-                For i As Integer = 1 To 7
-                    main.Button7.PerformClick()
-                Next
+                Shift(main, 7)
                 Assert.Equal("NDSPatch,CrashMe,Arm7,Header,Drive", captions())
                 Assert.Equal("Send the ROM to your specified location;flashcard.", main.ButtonHelp.GetToolTip(main.Button6))
                 Assert.Equal("Patch the ROM for older purposes.", main.ButtonHelp.GetToolTip(main.Button2))
@@ -91,9 +89,7 @@ Public Class FormTests
     ''' <summary>Opens the Header editor from its caption, shows what it read, and saves new fields.</summary>
     Private Shared Function EditHeader(ByVal main As Form1, ByVal rom As String, Optional ByVal beforeSave As Action(Of Header) = Nothing) As String
         main.TextBox1.Text = rom
-        For i As Integer = 1 To 5
-            main.Button7.PerformClick()
-        Next
+        Shift(main, 5)
         Dim shown As String = ""
         Dim dialogs As New Dialogs(
             Sub(dialog)
@@ -151,16 +147,7 @@ Public Class FormTests
                 EditHeader(main, rom)
                 Dim after() As Byte = File.ReadAllBytes(rom)
                 Assert.Equal(&H200, BitConverter.ToInt32(after, &H80))
-                ' The CRC-16 (0xA001, from 0xFFFF) of the fixed header's first 0x15E bytes.
-                Dim crc As Integer = &HFFFF
-                For Each b In after.Take(&H15E)
-                    crc = crc Xor b
-                    For bit As Integer = 1 To 8
-                        crc = If((crc And 1) = 1, (crc >> 1) Xor &HA001, crc >> 1)
-                    Next
-                Next
-                Assert.Equal(crc, CInt(BitConverter.ToUInt16(after, &H15E)))
-                Assert.NotEqual(0, crc)
+                Assert.Equal(HeaderCrc(after), CInt(BitConverter.ToUInt16(after, &H15E)))
             End Sub,
             Sub() File.WriteAllText(Work & "headeropt.txt", "11111"))
     End Sub
@@ -202,9 +189,7 @@ Public Class FormTests
                 Directory.CreateDirectory(Path.Combine(Temp, "card"))
                 File.WriteAllText(Work & "options.txt", "111111111111" & Path.Combine(Temp, "card"))
                 main.TextBox1.Text = rom
-                For i As Integer = 1 To 6
-                    main.Button7.PerformClick()
-                Next
+                Shift(main, 6)
                 Dim dialogs As New Dialogs(Press("OK"), Press("OK"))
                 main.Button6.PerformClick()
                 Assert.Equal(File.ReadAllBytes(rom), File.ReadAllBytes(Path.Combine(Temp, "card", "game.nds")))

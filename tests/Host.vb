@@ -63,6 +63,76 @@ Friend Module Host
         head(&H12) = 2
         Return head
     End Function
+
+    Friend Function Ascii(ByVal text As String) As Byte()
+        Return System.Text.Encoding.ASCII.GetBytes(text)
+    End Function
+
+    ''' <summary>
+    ''' A small ROM: ARM9 (given, or a short text), ARM7, an ARM9 overlay table with one overlay
+    ''' (file 0), and the files readme.txt (1) and sound/a.bin (2), each part on 16 bytes.
+    ''' </summary>
+    Friend Function NewRom(ByVal title As String, Optional ByVal arm9() As Byte = Nothing) As Byte()
+        Dim fnt As New List(Of Byte)
+        fnt.AddRange(BitConverter.GetBytes(16)) : fnt.AddRange({1, 0, 2, 0})
+        fnt.AddRange(BitConverter.GetBytes(36)) : fnt.AddRange({2, 0, 0, &HF0})
+        fnt.Add(10) : fnt.AddRange(Ascii("readme.txt")) : fnt.Add(&H85) : fnt.AddRange(Ascii("sound")) : fnt.AddRange({1, &HF0, 0})
+        fnt.Add(5) : fnt.AddRange(Ascii("a.bin")) : fnt.Add(0)
+        Dim parts()() As Byte = {If(arm9, Ascii("ARM9 code of ROM")), Ascii("ARM7 code"), New Byte(31) {}, fnt.ToArray(), New Byte(23) {},
+                                 Ascii("overlay!"), Ascii("Hello, ROM!"), Ascii("sound data")}
+        Dim offsets(parts.Length) As Integer
+        offsets(0) = &H200
+        For i As Integer = 0 To parts.Length - 1
+            offsets(i + 1) = (offsets(i) + parts(i).Length + 15) And Not 15
+        Next
+        Dim rom(offsets(parts.Length) - 1) As Byte
+        NewHeader(title).CopyTo(rom, 0)
+        For i As Integer = 0 To parts.Length - 1
+            parts(i).CopyTo(rom, offsets(i))
+        Next
+        For i As Integer = 0 To 2
+            BitConverter.GetBytes(offsets(5 + i)).CopyTo(rom, offsets(4) + 8 * i)
+            BitConverter.GetBytes(offsets(5 + i) + parts(5 + i).Length).CopyTo(rom, offsets(4) + 8 * i + 4)
+        Next
+        Dim fields() As Integer = {&H20, offsets(0), &H2C, parts(0).Length, &H30, offsets(1), &H3C, parts(1).Length, &H50, offsets(2), &H54, 32,
+                                   &H40, offsets(3), &H44, parts(3).Length, &H48, offsets(4), &H4C, 24, &H80, rom.Length}
+        For i As Integer = 0 To fields.Length - 1 Step 2
+            BitConverter.GetBytes(fields(i + 1)).CopyTo(rom, fields(i))
+        Next
+        Return rom
+    End Function
+
+    ''' <summary>The ROM's part whose offset and size the header holds at field and field + 12.</summary>
+    Friend Function Part(ByVal rom() As Byte, ByVal field As Integer) As Byte()
+        Return rom.Skip(BitConverter.ToInt32(rom, field)).Take(BitConverter.ToInt32(rom, field + 12)).ToArray()
+    End Function
+
+    ''' <summary>Presses ">" the given number of times.</summary>
+    Friend Sub Shift(ByVal main As Form1, ByVal times As Integer)
+        For i As Integer = 1 To times
+            main.Button7.PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>Writes a small ROM to the temporary folder and puts its path in Form1, as browsing does.</summary>
+    Friend Function Staged(ByVal main As Form1, ByVal title As String, Optional ByVal rom() As Byte = Nothing) As String
+        Dim file As String = Path.Combine(Temp, title & ".nds")
+        IO.File.WriteAllBytes(file, If(rom, NewRom(title)))
+        main.TextBox1.Text = file
+        Return file
+    End Function
+
+    ''' <summary>The header CRC as the format gives it: CRC-16 (0xA001, from 0xFFFF) of 0x000-0x15D.</summary>
+    Friend Function HeaderCrc(ByVal rom() As Byte) As Integer
+        Dim crc As Integer = &HFFFF
+        For Each b In rom.Take(&H15E)
+            crc = crc Xor b
+            For bit As Integer = 1 To 8
+                crc = If((crc And 1) = 1, (crc >> 1) Xor &HA001, crc >> 1)
+            Next
+        Next
+        Return crc
+    End Function
 End Module
 
 ''' <summary>
