@@ -87,8 +87,8 @@ Public Class FormTests
     End Sub
 
     ''' <summary>Opens the Header editor from its caption, shows what it read, and saves new fields.</summary>
-    Private Shared Function EditHeader(ByVal main As Form1, ByVal rom As String, Optional ByVal beforeSave As Action(Of Header) = Nothing) As String
-        main.TextBox1.Text = rom
+    Private Shared Function EditHeader(ByVal main As Form1, ByVal rom() As Byte, Optional ByVal beforeSave As Action(Of Header) = Nothing) As String
+        If rom IsNot Nothing Then Staged(main, "HEADER", rom)
         Shift(main, 5)
         Dim shown As String = ""
         Dim dialogs As New Dialogs(
@@ -109,11 +109,9 @@ Public Class FormTests
     <Fact>
     Public Sub HeaderWritesTheFieldsAndNoFixWithoutHeaderOpt()
         Run(Sub(main)
-                Dim rom As String = Path.Combine(Temp, "game.nds")
                 Dim before() As Byte = NewHeader("LONGERTITLE")
-                File.WriteAllBytes(rom, before)
-                Assert.Equal("LONGERTITLE/ABCD/01", EditHeader(main, rom))
-                Dim after() As Byte = File.ReadAllBytes(rom)
+                Assert.Equal("LONGERTITLE/ABCD/01", EditHeader(main, before))
+                Dim after() As Byte = File.ReadAllBytes(main.TextBox1.Text)
                 Assert.Equal("NEW" & New String(ChrW(0), 9) & "NTTL99", System.Text.Encoding.ASCII.GetString(after, 0, 18))
                 Assert.Equal(before.Skip(18), after.Skip(18))
             End Sub)
@@ -126,11 +124,9 @@ Public Class FormTests
     <InlineData("00001", &H15C, "56CF")>
     Public Sub HeaderAppliesEachFixAlone(ByVal opt As String, ByVal offset As Integer, ByVal expected As String)
         Run(Sub(main)
-                Dim rom As String = Path.Combine(Temp, "game.nds")
                 Dim before() As Byte = NewHeader("FIX")
-                File.WriteAllBytes(rom, before)
-                EditHeader(main, rom)
-                Dim after() As Byte = File.ReadAllBytes(rom)
+                EditHeader(main, before)
+                Dim after() As Byte = File.ReadAllBytes(main.TextBox1.Text)
                 Assert.Equal(expected, BitConverter.ToString(after, offset, expected.Length \ 2).Replace("-", ""))
                 For i As Integer = 18 To after.Length - 1
                     If i < offset OrElse i >= offset + expected.Length \ 2 Then Assert.Equal(before(i), after(i))
@@ -142,10 +138,8 @@ Public Class FormTests
     <Fact>
     Public Sub HeaderChecksumCoversTheOtherFixes()
         Run(Sub(main)
-                Dim rom As String = Path.Combine(Temp, "game.nds")
-                File.WriteAllBytes(rom, NewHeader("CRC"))
-                EditHeader(main, rom)
-                Dim after() As Byte = File.ReadAllBytes(rom)
+                EditHeader(main, NewHeader("CRC"))
+                Dim after() As Byte = File.ReadAllBytes(main.TextBox1.Text)
                 Assert.Equal(&H200, BitConverter.ToInt32(after, &H80))
                 Assert.Equal(HeaderCrc(after), CInt(BitConverter.ToUInt16(after, &H15E)))
             End Sub,
@@ -155,8 +149,6 @@ Public Class FormTests
     <Fact>
     Public Sub HeaderOptsBoxesRoundTripThroughHeaderOpt()
         Run(Sub(main)
-                Dim rom As String = Path.Combine(Temp, "game.nds")
-                File.WriteAllBytes(rom, NewHeader("OPTS"))
                 Dim ticked As String = ""
                 Dim tick As Action(Of Header) =
                     Sub(header)
@@ -171,12 +163,12 @@ Public Class FormTests
                         header.Button2.PerformClick()
                         opts.Done()
                     End Sub
-                EditHeader(main, rom, tick)
+                EditHeader(main, NewHeader("OPTS"), tick)
                 Assert.Equal("10100", ReadText(Work & "headeropt.txt"))
                 For i As Integer = 1 To 5
                     main.Button9.PerformClick()
                 Next
-                EditHeader(main, rom, tick)
+                EditHeader(main, Nothing, tick)
                 Assert.Equal("0000010100", ticked)
             End Sub)
     End Sub
@@ -184,15 +176,13 @@ Public Class FormTests
     <Fact>
     Public Sub DriveCopiesTheRomOnceThenReportsTheError()
         Run(Sub(main)
-                Dim rom As String = Path.Combine(Temp, "game.nds")
-                File.WriteAllBytes(rom, NewHeader("DRIVE"))
+                Dim rom As String = Staged(main, "DRIVE", NewHeader("DRIVE"))
                 Directory.CreateDirectory(Path.Combine(Temp, "card"))
                 File.WriteAllText(Work & "options.txt", "111111111111" & Path.Combine(Temp, "card"))
-                main.TextBox1.Text = rom
                 Shift(main, 6)
                 Dim dialogs As New Dialogs(Press("OK"), Press("OK"))
                 main.Button6.PerformClick()
-                Assert.Equal(File.ReadAllBytes(rom), File.ReadAllBytes(Path.Combine(Temp, "card", "game.nds")))
+                Assert.Equal(File.ReadAllBytes(rom), File.ReadAllBytes(Path.Combine(Temp, "card", "DRIVE.nds")))
                 main.Button6.PerformClick()
                 Dim messages = dialogs.Done()
                 Assert.Equal("ROM send to drive!", messages(0))
