@@ -10,8 +10,9 @@ Public Class Options
 
     Private Sub Options_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim opt As String = My.Computer.FileSystem.ReadAllText("C:\dsbuff\options.txt")
+        Dim boxes() As CheckBox = Cards()
         For i As Integer = 0 To 11
-            Cards()(i).Checked = opt.Substring(i, 1) = "1"
+            boxes(i).Checked = opt.Substring(i, 1) = "1"
         Next
         TextBox1.Text = opt.Substring(12)
     End Sub

@@ -77,22 +77,29 @@ Module Program
         Save(parts("-y9"), Word(&H50), Word(&H54))
         Save(parts("-y7"), Word(&H58), Word(&H5C))
         If Word(&H68) <> 0 Then Save(parts("-t"), Word(&H68), &H840)
-        Dim fat As Integer = Word(&H48)
         Directory.CreateDirectory(parts("-y"))
         For Each table In {&H50, &H58}
             For entry As Integer = Word(table) To Word(table) + Word(table + 4) - 32 Step 32
-                Dim id As Integer = Word(entry + &H18)
-                Save(Path.Combine(parts("-y"), "overlay_" & id.ToString("D4") & ".bin"), Word(fat + id * 8), Word(fat + id * 8 + 4) - Word(fat + id * 8))
+                SaveFile(Overlay(Word(entry + &H18)), Word(entry + &H18))
             Next
         Next
         ExtractFolder(&HF000, parts("-d"))
     End Sub
 
+    ''' <summary>Writes the file whose start and end the FAT holds for id.</summary>
+    Private Sub SaveFile(ByVal name As String, ByVal id As Integer)
+        Dim fat As Integer = Word(&H48) + id * 8
+        Save(name, Word(fat), Word(fat + 4) - Word(fat))
+    End Sub
+
+    Private Function Overlay(ByVal id As Integer) As String
+        Return Path.Combine(parts("-y"), "overlay_" & id.ToString("D4") & ".bin")
+    End Function
+
     ''' <summary>Writes one FNT directory, its sub-table read entry by entry, into folder.</summary>
     Private Sub ExtractFolder(ByVal id As Integer, ByVal folder As String)
         Directory.CreateDirectory(folder)
         Dim fnt As Integer = Word(&H40)
-        Dim fat As Integer = Word(&H48)
         Dim entry As Integer = fnt + (id And &HFFF) * 8
         Dim position As Integer = fnt + Word(entry)
         Dim file As Integer = Half(entry + 4)
@@ -103,7 +110,7 @@ Module Program
                 ExtractFolder(Half(position + 1 + length), name)
                 position += 3 + length
             Else
-                Save(name, Word(fat + file * 8), Word(fat + file * 8 + 4) - Word(fat + file * 8))
+                SaveFile(name, file)
                 file += 1
                 position += 1 + length
             End If
@@ -128,10 +135,10 @@ Module Program
         Dim output As New MemoryStream()
         output.SetLength(&H4000)
         Dim arm9() As Byte = Part("-9"), arm7() As Byte = Part("-7"), y9() As Byte = Part("-y9"), y7() As Byte = Part("-y7")
-        SetWord(&H20, Put(output, arm9), &H2C, arm9.Length)
-        SetWord(&H50, If(y9.Length = 0, 0, Put(output, y9)), &H54, y9.Length)
-        SetWord(&H30, Put(output, arm7), &H3C, arm7.Length)
-        SetWord(&H58, If(y7.Length = 0, 0, Put(output, y7)), &H5C, y7.Length)
+        SetWords(&H20, Put(output, arm9), &H2C, arm9.Length)
+        SetWords(&H50, If(y9.Length = 0, 0, Put(output, y9)), &H54, y9.Length)
+        SetWords(&H30, Put(output, arm7), &H3C, arm7.Length)
+        SetWords(&H58, If(y7.Length = 0, 0, Put(output, y7)), &H5C, y7.Length)
 
         ' Overlays keep the file IDs that their tables give; the file system's files follow them.
         Dim files As New List(Of String)
@@ -141,15 +148,15 @@ Module Program
                 Do While files.Count <= id
                     files.Add(Nothing)
                 Loop
-                files(id) = Path.Combine(parts("-y"), "overlay_" & id.ToString("D4") & ".bin")
+                files(id) = Overlay(id)
             Next
         Next
         Dim fnt() As Byte = BuildFnt(files)
-        SetWord(&H40, Put(output, fnt), &H44, fnt.Length)
+        SetWords(&H40, Put(output, fnt), &H44, fnt.Length)
         Dim fat(files.Count * 8 - 1) As Byte
         Dim fatOffset As Integer = Put(output, fat)
-        SetWord(&H48, fatOffset, &H4C, fat.Length)
-        SetWord(&H68, If(IO.File.Exists(parts("-t")), Put(output, Part("-t")), 0), &H80, 0)
+        Dim banner() As Byte = Part("-t")
+        SetWords(&H48, fatOffset, &H4C, fat.Length, &H68, If(banner.Length = 0, 0, Put(output, banner)))
         For id As Integer = 0 To files.Count - 1
             Dim data() As Byte = IO.File.ReadAllBytes(files(id))
             Dim start As Integer = Put(output, data)
@@ -158,16 +165,18 @@ Module Program
         Next
         output.Position = fatOffset
         output.Write(fat, 0, fat.Length)
-        SetWord(&H80, CInt(output.Length), &H84, &H4000)
+        SetWords(&H80, CInt(output.Length), &H84, &H4000)
         BitConverter.GetBytes(Crc16(rom, 0, &H15E)).CopyTo(rom, &H15E)
         output.Position = 0
         output.Write(rom, 0, &H200)
         IO.File.WriteAllBytes(file, output.ToArray())
     End Sub
 
-    Private Sub SetWord(ByVal offset As Integer, ByVal value As Integer, ByVal sizeOffset As Integer, ByVal size As Integer)
-        BitConverter.GetBytes(value).CopyTo(rom, offset)
-        BitConverter.GetBytes(size).CopyTo(rom, sizeOffset)
+    ''' <summary>Sets header words, given as offset, value, offset, value...</summary>
+    Private Sub SetWords(ByVal ParamArray pairs() As Integer)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            BitConverter.GetBytes(pairs(i + 1)).CopyTo(rom, pairs(i))
+        Next
     End Sub
 
     ''' <summary>
