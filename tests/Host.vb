@@ -51,7 +51,8 @@ Friend Module Host
         Return Sub(dialog)
                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fileDialog)
                    DirectCast(field("fileNameComboBox"), ComboBox).Text = file
-                   DirectCast(field("openSaveButton"), Button).PerformClick()
+                   ' Clicked once this answer returns, so that a prompt it opens is answered in turn.
+                   dialog.BeginInvoke(New Action(AddressOf DirectCast(field("openSaveButton"), Button).PerformClick))
                End Sub
     End Function
 
@@ -153,6 +154,8 @@ Friend Class Dialogs
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
+        ' A save dialog shown again is the same form, to be answered again.
+        answered.RemoveAll(Function(f) Not f.Visible)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f))
         If dialog Is Nothing Then Return
         answered.Add(dialog)
